@@ -98,8 +98,8 @@ Public Class frmMain
             ' first job runs only after one full interval, not at once.
             cmdStart.PerformClick()
 
-            Me.WindowState = FormWindowState.Minimized
             Me.ShowInTaskbar = False
+            Me.WindowState = FormWindowState.Minimized
 
             NotifyIcon1.Visible = True
             basORCA_PushAPI_Launchar.strStartMode = "1"

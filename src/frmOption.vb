@@ -75,6 +75,7 @@ Public Class frmOption
         strLanchExeName(3) = txtExeName3.Text
         strLanchExeName(4) = txtExeName4.Text
         strLanchExeName(5) = txtExeName5.Text
+        strPushData2Log = If(chkLog.Checked, "1", "0")
 
         '保存
         Dim bolRtn As Integer
@@ -98,6 +99,7 @@ Public Class frmOption
         txtExeName3.Text = strLanchExeName(3)
         txtExeName4.Text = strLanchExeName(4)
         txtExeName5.Text = strLanchExeName(5)
+        chkLog.Checked = (strPushData2Log = "1")
     End Sub
 
 End Class
