@@ -96,9 +96,12 @@ Public Class PushTests
             Assert.Equal("00002", basORCAAPI.strPushPatient_ID(1))
 
             basORCAAPI.strORCAPassword = "wrong"
+            basORCA_PushAPI_Launchar.strPushData2Log = "1"
             basORCAAPI.Check_PushData()
             Assert.Contains("error", basORCAAPI.strPushAPIResult)
             Assert.Contains("401", basORCAAPI.strPushAPIResult)
+            Dim strLog As String = basNetKyoutuu.Get_AppPath2() & "/log/" & DateTime.Now.ToString("yyyyMM/dd") & ".csv"
+            Assert.EndsWith(",PushData受信," & basORCAAPI.strPushAPIResult, IO.File.ReadAllLines(strLog, sjis).Last())
         Finally
             server.Stop()
         End Try

@@ -138,6 +138,19 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub StartAndInterrupt_RunTheTimerAndLockTheMenus()
+        Dim onClick As Reflection.MethodInfo = GetType(Windows.Forms.Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using frm As New frmMain
+            onClick.Invoke(frm.cmdStart, {EventArgs.Empty})
+            Assert.True(frm.Timer1.Enabled)
+            Assert.False(frm.mnuTool.Enabled Or frm.mnuHelp.Enabled Or frm.cmdStart.Enabled)
+            onClick.Invoke(frm.cmdInterrupt, {EventArgs.Empty})
+            Assert.False(frm.Timer1.Enabled)
+            Assert.True(frm.mnuTool.Enabled And frm.mnuHelp.Enabled And frm.cmdStart.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AboutDialog_ShowsTheRunningVersion()
         Using frm As New frmAbout2
             frm.Show()

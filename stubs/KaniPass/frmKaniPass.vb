@@ -5,19 +5,19 @@
 Public Class frmKaniPass
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly txtID As New TextBox With {.Location = New Point(120, 50), .Width = 220}
-    Private ReadOnly txtPass As New TextBox With {.Location = New Point(120, 80), .Width = 220, .UseSystemPasswordChar = True}
+    Private ReadOnly txtID As New TextBox With {.Location = New Point(120, 50), .Width = 300}
+    Private ReadOnly txtPass As New TextBox With {.Location = New Point(120, 80), .Width = 300, .UseSystemPasswordChar = True}
     Private ReadOnly lblDays As New Label With {.Location = New Point(12, 115), .AutoSize = True}
     Private blnFirst As Boolean
     Private intDaysLeft As Integer
 
     Public Sub New()
         Me.Text = "起動パスワード"
-        Me.ClientSize = New Size(360, 210)
+        Me.ClientSize = New Size(440, 210)
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.StartPosition = FormStartPosition.CenterScreen
         Dim cmdAuth As New Button With {.Text = "認証", .Location = New Point(120, 170)}
-        Dim cmdTrial As New Button With {.Text = "試用", .Location = New Point(220, 170)}
+        Dim cmdTrial As New Button With {.Text = "試用", .Location = New Point(240, 170)}
         AddHandler cmdAuth.Click, AddressOf cmdAuth_Click
         AddHandler cmdTrial.Click, AddressOf cmdTrial_Click
         Me.Controls.AddRange(New Control() {
