@@ -173,7 +173,7 @@ Module basORCAAPI
             strPushRequest_Number(i) = Json_Text(body, "Request_Number")
             strPushAdmission_Date(i) = Json_Text(body, "Admission_Date")
             strPushDischarge_Date(i) = Json_Text(body, "Discharge_Date")
-            Dim med As Newtonsoft.Json.Linq.JArray = TryCast(If(body Is Nothing, Nothing, body("Medical_Information")), Newtonsoft.Json.Linq.JArray)
+            Dim med As Newtonsoft.Json.Linq.JArray = TryCast(data.SelectToken("body.Medical_Information"), Newtonsoft.Json.Linq.JArray)
             intPushMedical_Information(i) = If(med Is Nothing, 0, med.Count)
             For j As Integer = 1 To intPushMedical_Information(i)
                 strPushMedical_Information_Insurance_Combination_Number(i, j) = Json_Text(med(j - 1), "Insurance_Combination_Number")

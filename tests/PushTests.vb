@@ -100,7 +100,7 @@ Public Class PushTests
             basORCAAPI.Check_PushData()
             Assert.Contains("error", basORCAAPI.strPushAPIResult)
             Assert.Contains("401", basORCAAPI.strPushAPIResult)
-            Dim strLog As String = basNetKyoutuu.Get_AppPath2() & "/log/" & DateTime.Now.ToString("yyyyMM/dd") & ".csv"
+            Dim strLog As String = SettingsTests.DayLogPath()
             Assert.EndsWith(",PushData受信," & basORCAAPI.strPushAPIResult, IO.File.ReadAllLines(strLog, sjis).Last())
         Finally
             server.Stop()

@@ -2,13 +2,13 @@
 
 Public Class SettingsTests
 
-    Friend Shared Function IniPath() As String
-        Return basNetKyoutuu.Get_AppPath2() & "/" & basNetKyoutuu.Get_AppExeName2() & ".ini"
-    End Function
-
     Friend Shared Sub DeleteIni()
-        IO.File.Delete(IniPath())
+        IO.File.Delete(basNetKyoutuu.Get_AppPath2() & "/" & basNetKyoutuu.Get_AppExeName2() & ".ini")
     End Sub
+
+    Friend Shared Function DayLogPath() As String
+        Return basNetKyoutuu.Get_AppPath2() & "/log/" & DateTime.Now.ToString("yyyyMM/dd") & ".csv"
+    End Function
 
     <Fact>
     Public Sub MissingIni_GivesDefaults()
@@ -107,7 +107,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub LogWrite_AppendsDatedLineToTheDayFile()
-        Dim strFile As String = basNetKyoutuu.Get_AppPath2() & "/log/" & DateTime.Now.ToString("yyyyMM") & "/" & DateTime.Now.ToString("dd") & ".csv"
+        Dim strFile As String = DayLogPath()
         basNetKyoutuu.Log_Write("テスト", "ログ本文")
         Dim strLast As String = IO.File.ReadAllLines(strFile, Text.Encoding.GetEncoding("shift_jis")).Last()
         Assert.StartsWith(DateTime.Now.ToString("yyyy/MM/dd"), strLast)
