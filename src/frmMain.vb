@@ -1,5 +1,10 @@
 Public Class frmMain
+    Private blnLoaded As Boolean
+
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again whenever the window handle is re-created (ShowInTaskbar does that); run once, as on Windows.
+        If blnLoaded Then Return
+        blnLoaded = True
         Dim intRtn As Integer = 0
         Dim intWait As Integer = 0
         '各種設定値の初期値を設定
