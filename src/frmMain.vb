@@ -241,6 +241,11 @@ Public Class frmMain
 
     End Sub
 
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Mono's NotifyIcon ignores the components container; left to the finalizer, a shown tray icon hangs the exit.
+        NotifyIcon1.Dispose()
+    End Sub
+
     Private Sub comteMain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comteMain.Click
         ' This restores the window from the tray, and the tray icon stays visible.
         NotifyIcon1.Visible = True
