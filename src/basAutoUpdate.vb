@@ -19,6 +19,7 @@ Module basAutoUpdate
                 If MessageBox.Show("最新版 " & strUpdate_Version & "に更新しますか？", "更新確認", _
                                    MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     intRet = Download_Update_File()
+                    intRtn = intRet
                     If intRet = 0 Then
                         Application.Restart()
                     End If
@@ -31,7 +32,7 @@ Module basAutoUpdate
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             intRtn = 1
         End Try
         '結果を返す
@@ -41,7 +42,7 @@ Module basAutoUpdate
     ''' 更新確認
     ''' </summary>
     Public Function Check_Update() As Boolean
-        Dim webClient_DL As System.Net.WebClient
+        Dim webClient_DL As System.Net.WebClient = Nothing
         Dim strHTML As String
         Dim strVer As String = ""
         Dim strPATN As String = String.Format("Ver-{0}", My.Application.Info.Version.ToString)
@@ -57,16 +58,15 @@ Module basAutoUpdate
             'Webから取得
             strHTML = webClient_DL.DownloadString(strUpdateURL)
 
-            '解放
-            webClient_DL.Dispose()
-
             'バージョン開始位置
             intPos_Verf = strHTML.IndexOf("Ver-", 0)
-            If intPos_Verf <> 0 Then
+            If intPos_Verf >= 0 Then
                 'バージョン終了位置
                 intPos_rer = strHTML.IndexOf(" は", intPos_Verf)
                 'バージョン確定
                 strVer = strHTML.Substring(intPos_Verf, intPos_rer - intPos_Verf)
+            Else
+                Throw New FormatException("更新ページにバージョンがありません。")
             End If
             '更新確認
             If strVer <> strPATN Then
@@ -77,8 +77,11 @@ Module basAutoUpdate
                 blnRtn = False
             End If
         Catch ex As Exception
-            'そのまま続ける
-            blnRtn = False '確認失敗 
+            '確認失敗は呼出し元で表示する
+            Throw
+        Finally
+            '解放
+            If webClient_DL IsNot Nothing Then webClient_DL.Dispose()
         End Try
         Return blnRtn
     End Function

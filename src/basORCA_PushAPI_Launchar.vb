@@ -522,35 +522,35 @@ Module basORCA_PushAPI_Launchar
                 Select Case strPushEvent(intCount)
                     Case "patient_accept"
                         intRet = Create_File_Patient_Accept(intCount)
-                        If strLanchExeName(1).Length > 0 Then
+                        If intRet = 0 AndAlso strLanchExeName(1).Length > 0 Then
                             intRet = Start_Process(strLanchExeName(1), "", 3)
                             intRet = Log_Write("受付情報連携プログラム起動", "ファイル名=" & strLanchExeName(1))
                             frmMain.lisData.Items.Add("受付情報連携プログラム起動=" & strLanchExeName(1))
                         End If
                     Case "patient_infomation"
                         intRet = Create_File_Patient_Infomation(intCount)
-                        If strLanchExeName(2).Length > 0 Then
+                        If intRet = 0 AndAlso strLanchExeName(2).Length > 0 Then
                             intRet = Start_Process(strLanchExeName(2), "", 3)
                             intRet = Log_Write("患者登録連携プログラム起動", "ファイル名=" & strLanchExeName(2))
                             frmMain.lisData.Items.Add("患者登録連携プログラム起動=" & strLanchExeName(2))
                         End If
                     Case "patient_account"
                         intRet = Create_File_Patient_Account(intCount)
-                        If strLanchExeName(3).Length > 0 Then
+                        If intRet = 0 AndAlso strLanchExeName(3).Length > 0 Then
                             intRet = Start_Process(strLanchExeName(3), "", 3)
                             intRet = Log_Write("診療行為連携プログラム起動", "ファイル名=" & strLanchExeName(3))
                             frmMain.lisData.Items.Add("診療行為連携プログラム起動=" & strLanchExeName(3))
                         End If
                     Case "patient_hospital_stay"
                         intRet = Create_File_Patient_Hospital_Stay(intCount)
-                        If strLanchExeName(4).Length > 0 Then
+                        If intRet = 0 AndAlso strLanchExeName(4).Length > 0 Then
                             intRet = Start_Process(strLanchExeName(4), "", 3)
                             intRet = Log_Write("入退院登録連携プログラム起動", "ファイル名=" & strLanchExeName(4))
                             frmMain.lisData.Items.Add("入退院登録連携プログラム起動=" & strLanchExeName(4))
                         End If
                     Case "patient_memo"
                         intRet = Create_File_Patient_Memo(intCount)
-                        If strLanchExeName(5).Length > 0 Then
+                        If intRet = 0 AndAlso strLanchExeName(5).Length > 0 Then
                             intRet = Start_Process(strLanchExeName(5), "", 3)
                             intRet = Log_Write("メモ登録連携プログラム起動", "ファイル名=" & strLanchExeName(5))
                             frmMain.lisData.Items.Add("メモ登録連携プログラム起動=" & strLanchExeName(5))
@@ -588,7 +588,9 @@ Module basORCA_PushAPI_Launchar
                         If blnUpdate Then
                             dteLastGetTime = DateTime.Parse(strGetLastDate & " " & strGetLastTime)
                             dteformatString = dteLastGetTime.AddMinutes(1)
+                            strGetLastDate = dteformatString.ToString("yyyy/MM/dd")
                             strGetLastTime = dteformatString.ToString("HH:mm:ss")
+                            intRet = Put_Sys_Last_Update_Date()
                             intRet = Put_Sys_Last_Update_Time()
                             blnUpdate = False
                         End If

@@ -99,9 +99,10 @@ Public Class frmMain
 
         'スタート指定のあるとき、自動開始する
         If (strCmd.Length >= 5) AndAlso (strCmd.Substring(0, 5) = "START") Then
-            ' PerformClick runs cmdStart_Click, which enables the timer and locks the menus. The
-            ' first job runs only after one full interval, not at once.
-            cmdStart.PerformClick()
+            ' cmdStart_Click enables the timer and locks the menus; it is called directly, since the
+            ' form is not yet visible during Load and PerformClick would do nothing. The first job
+            ' runs only after one full interval, not at once.
+            cmdStart_Click(cmdStart, EventArgs.Empty)
 
             Me.ShowInTaskbar = False
             Me.WindowState = FormWindowState.Minimized
@@ -120,8 +121,8 @@ Public Class frmMain
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click
         'ヘルプのバージョンにオブジェクトを渡してダイアログを表示
         Dim objfrmAbout2 As New frmAbout2
-        objfrmAbout2.ShowDialog(Me)
         objfrmAbout2.ShowInTaskbar = False
+        objfrmAbout2.ShowDialog(Me)
         objfrmAbout2.Dispose()
 
     End Sub
@@ -142,8 +143,8 @@ Public Class frmMain
     Private Sub mnuToolORCA_AP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolORCA_API.Click
         'オプションフォームにオブジェクトを渡してダイアログを表示
         Dim objfrmOptionORCA_API As New frmOptionORCA_API
-        objfrmOptionORCA_API.ShowDialog(Me)
         objfrmOptionORCA_API.ShowInTaskbar = False
+        objfrmOptionORCA_API.ShowDialog(Me)
         objfrmOptionORCA_API.Dispose()
 
     End Sub
@@ -151,24 +152,24 @@ Public Class frmMain
     Private Sub mnuToolORCA_Cloud_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolORCA_Cloud.Click
         '設定フォームにオブジェクトを渡してダイアログを表示
         Dim objfrmOptionORCA_API_Cloud As New frmOptionORCA_API_Cloud
-        objfrmOptionORCA_API_Cloud.ShowDialog(Me)
         objfrmOptionORCA_API_Cloud.ShowInTaskbar = False
+        objfrmOptionORCA_API_Cloud.ShowDialog(Me)
         objfrmOptionORCA_API_Cloud.Dispose()
 
     End Sub
     Private Sub mnuToolOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolOption.Click
         'オプションフォームにオブジェクトを渡してダイアログを表示
         Dim objfrmOption As New frmOption
-        objfrmOption.ShowDialog(Me)
         objfrmOption.ShowInTaskbar = False
+        objfrmOption.ShowDialog(Me)
         objfrmOption.Dispose()
 
     End Sub
     Private Sub mnuToolUpTimeInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolUpTimeInfo.Click
         '取得及び更新情報の設定
         Dim objfrmOptionUptime As New frmOptionUptime
-        objfrmOptionUptime.ShowDialog(Me)
         objfrmOptionUptime.ShowInTaskbar = False
+        objfrmOptionUptime.ShowDialog(Me)
         objfrmOptionUptime.Dispose()
 
     End Sub
