@@ -16,12 +16,10 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Accept(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSName As String
         Dim strSDelm As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
-        Dim strCSVData2 As String
         Dim strCSVData As String = ""
         Dim swStreamWriter As System.IO.StreamWriter
         Try
@@ -88,13 +86,11 @@ Module basORCA_PushAPI_Launchar
         Dim intRet As Integer
         Dim intRtn As Integer = 0
         Dim intWCount As Integer
-        Dim strSName As String
         Dim strSDelm As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
         Dim strCSVData2 As String
-        Dim strCSVData As String = ""
         Dim swStreamWriter As System.IO.StreamWriter
         Try
             strCSVname = "Patient_Accountt_" _
@@ -163,12 +159,10 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Hospital_Stay(intWDCounr As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSName As String
         Dim strSDelm As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
-        Dim strCSVData2 As String
         Dim strCSVData As String = ""
         Dim swStreamWriter As System.IO.StreamWriter
         Try
@@ -226,12 +220,10 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Infomation(intWDCounr As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSName As String
         Dim strSDelm As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
-        Dim strCSVData2 As String
         Dim strCSVData As String = ""
         Dim swStreamWriter As System.IO.StreamWriter
         Try
@@ -289,12 +281,10 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Memo(intWDCounr As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSName As String
         Dim strSDelm As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
-        Dim strCSVData2 As String
         Dim strCSVData As String = ""
         Dim swStreamWriter As System.IO.StreamWriter
         Try
