@@ -155,8 +155,8 @@ Module basORCA_PushAPI_Launchar
     ''' <summary>
     ''' 入院予定または入院実期 取得したJSONデータをCSVファイルに変換
     ''' </summary>
-    ''' <param name="intWDCounr"></param>
-    Public Function Create_File_Patient_Hospital_Stay(intWDCounr As Integer) As Integer
+    ''' <param name="intWDCount"></param>
+    Public Function Create_File_Patient_Hospital_Stay(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
         Dim strSDelm As String = ""
@@ -167,29 +167,29 @@ Module basORCA_PushAPI_Launchar
         Dim swStreamWriter As System.IO.StreamWriter
         Try
             strCSVname = "Patient_Hospital_Stay_" _
-                         & strPushPatient_ID(intWDCounr) _
+                         & strPushPatient_ID(intWDCount) _
                          & "_" _
-                         & strPushtime(intWDCounr).Substring(0, 10).Replace("/", "").Replace("-", "") _
+                         & strPushtime(intWDCount).Substring(0, 10).Replace("/", "").Replace("-", "") _
                          & "_" _
-                         & strPushtime(intWDCounr).Substring(11, 8).Replace(":", "") _
+                         & strPushtime(intWDCount).Substring(11, 8).Replace(":", "") _
                          & ".csv"
-            strCSVData1 = strPushUUID(intWDCounr) _
+            strCSVData1 = strPushUUID(intWDCount) _
                          & "," _
-                         & strPushID(intWDCounr) _
+                         & strPushID(intWDCount) _
                          & "," _
-                         & strPushEvent(intWDCounr) _
+                         & strPushEvent(intWDCount) _
                          & "," _
-                         & strPushUser(intWDCounr) _
+                         & strPushUser(intWDCount) _
                          & "," _
-                         & strPushRequest_Number(intWDCounr) _
+                         & strPushRequest_Number(intWDCount) _
                          & "," _
-                         & strPushPatient_ID(intWDCounr) _
+                         & strPushPatient_ID(intWDCount) _
                          & "," _
-                         & strPushAdmission_Date(intWDCounr) _
+                         & strPushAdmission_Date(intWDCount) _
                          & "," _
-                         & strPushDischarge_Date(intWDCounr) _
+                         & strPushDischarge_Date(intWDCount) _
                          & "," _
-                          & strPushtime(intWDCounr)
+                          & strPushtime(intWDCount)
 
             strCSVData = strCSVData1
 
@@ -216,8 +216,8 @@ Module basORCA_PushAPI_Launchar
     ''' <summary>
     ''' 患者登録 取得したJSONデータをCSVファイルに変換
     ''' </summary>
-    ''' <param name="intWDCounr"></param>
-    Public Function Create_File_Patient_Infomation(intWDCounr As Integer) As Integer
+    ''' <param name="intWDCount"></param>
+    Public Function Create_File_Patient_Infomation(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
         Dim strSDelm As String = ""
@@ -228,29 +228,29 @@ Module basORCA_PushAPI_Launchar
         Dim swStreamWriter As System.IO.StreamWriter
         Try
             strCSVname = "Patient_Infomation_" _
-                         & strPushPatient_ID(intWDCounr) _
+                         & strPushPatient_ID(intWDCount) _
                          & "_" _
-                         & strPushInformation_Date(intWDCounr).Replace("-", "") _
+                         & strPushInformation_Date(intWDCount).Replace("-", "") _
                          & "_" _
-                         & strPushInformation_Time(intWDCounr).Replace(":", "") _
+                         & strPushInformation_Time(intWDCount).Replace(":", "") _
                          & ".csv"
-            strCSVData1 = strPushUUID(intWDCounr) _
+            strCSVData1 = strPushUUID(intWDCount) _
                          & "," _
-                         & strPushID(intWDCounr) _
+                         & strPushID(intWDCount) _
                          & "," _
-                         & strPushEvent(intWDCounr) _
+                         & strPushEvent(intWDCount) _
                          & "," _
-                         & strPushUser(intWDCounr) _
+                         & strPushUser(intWDCount) _
                          & "," _
-                         & strPushPatient_Mode(intWDCounr) _
+                         & strPushPatient_Mode(intWDCount) _
                          & "," _
-                         & strPushPatient_ID(intWDCounr) _
+                         & strPushPatient_ID(intWDCount) _
                          & "," _
-                         & strPushInformation_Date(intWDCounr) _
+                         & strPushInformation_Date(intWDCount) _
                          & "," _
-                         & strPushInformation_Time(intWDCounr) _
+                         & strPushInformation_Time(intWDCount) _
                          & "," _
-                          & strPushtime(intWDCounr)
+                          & strPushtime(intWDCount)
 
             strCSVData = strCSVData1
 
@@ -277,8 +277,8 @@ Module basORCA_PushAPI_Launchar
     ''' <summary>
     ''' メモ登録 取得したJSONデータをCSVファイルに変換
     ''' </summary>
-    ''' <param name="intWDCounr"></param>
-    Public Function Create_File_Patient_Memo(intWDCounr As Integer) As Integer
+    ''' <param name="intWDCount"></param>
+    Public Function Create_File_Patient_Memo(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
         Dim strSDelm As String = ""
@@ -289,37 +289,37 @@ Module basORCA_PushAPI_Launchar
         Dim swStreamWriter As System.IO.StreamWriter
         Try
             strCSVname = "Patient_Memo_" _
-                         & strPushPatient_ID(intWDCounr) _
+                         & strPushPatient_ID(intWDCount) _
                          & "_" _
-                         & strPushAccept_Date(intWDCounr).Replace("-", "") _
+                         & strPushAccept_Date(intWDCount).Replace("-", "") _
                          & "_" _
-                         & strPushAccept_Time(intWDCounr).Replace(":", "") _
+                         & strPushAccept_Time(intWDCount).Replace(":", "") _
                          & ".csv"
-            strCSVData1 = strPushUUID(intWDCounr) _
+            strCSVData1 = strPushUUID(intWDCount) _
                          & "," _
-                         & strPushID(intWDCounr) _
+                         & strPushID(intWDCount) _
                          & "," _
-                         & strPushEvent(intWDCounr) _
+                         & strPushEvent(intWDCount) _
                          & "," _
-                         & strPushUser(intWDCounr) _
+                         & strPushUser(intWDCount) _
                          & "," _
-                         & strPushPatient_Mode(intWDCounr) _
+                         & strPushPatient_Mode(intWDCount) _
                          & "," _
-                         & strPushPatient_ID(intWDCounr) _
+                         & strPushPatient_ID(intWDCount) _
                          & "," _
-                         & strPushAccept_Date(intWDCounr) _
+                         & strPushAccept_Date(intWDCount) _
                          & "," _
-                         & strPushAccept_Time(intWDCounr) _
+                         & strPushAccept_Time(intWDCount) _
                          & "," _
-                         & strPushAccept_Id(intWDCounr) _
+                         & strPushAccept_Id(intWDCount) _
                          & "," _
-                         & strPushDepartment_Code(intWDCounr) _
+                         & strPushDepartment_Code(intWDCount) _
                          & "," _
-                         & strPushPhysician_Code(intWDCounr) _
+                         & strPushPhysician_Code(intWDCount) _
                          & "," _
-                         & strPushInsurance_Combination_Number(intWDCounr) _
+                         & strPushInsurance_Combination_Number(intWDCount) _
                          & "," _
-                         & strPushtime(intWDCounr)
+                         & strPushtime(intWDCount)
 
             strCSVData = strCSVData1
 
