@@ -16,7 +16,7 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Accept(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSDelm As String = ""
+        Dim strWorkFolder As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
@@ -58,13 +58,13 @@ Module basORCA_PushAPI_Launchar
 
             strCSVData = strCSVData1
 
-            strSDelm = Get_AppPath2() & "\Work\"
+            strWorkFolder = Get_AppPath2() & "\Work\"
 
-            swStreamWriter = New StreamWriter(strSDelm & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
+            swStreamWriter = New StreamWriter(strWorkFolder & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
             swStreamWriter.Write(strCSVData)
             swStreamWriter.Close()
 
-            strSPath = strSDelm & strCSVname
+            strSPath = strWorkFolder & strCSVname
             intRet = File_Move(strSPath, strOutForderName & "\" & strCSVname)
             intRet = Log_Write("受付連携ファイル出力", "ファイル名=" & strCSVname)
             frmMain.lisData.Items.Add("受付連携ファイル出力=" & strCSVname)
@@ -86,7 +86,7 @@ Module basORCA_PushAPI_Launchar
         Dim intRet As Integer
         Dim intRtn As Integer = 0
         Dim intWCount As Integer
-        Dim strSDelm As String = ""
+        Dim strWorkFolder As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
@@ -121,9 +121,9 @@ Module basORCA_PushAPI_Launchar
                          & strPushtime(intWDCount) _
                          & ","
 
-            strSDelm = Get_AppPath2() & "\Work\"
+            strWorkFolder = Get_AppPath2() & "\Work\"
 
-            swStreamWriter = New StreamWriter(strSDelm & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
+            swStreamWriter = New StreamWriter(strWorkFolder & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
 
             For intWCount = 1 To intPushMedical_Information(intWDCount)
                 strCSVData2 = strPushMedical_Information_Insurance_Combination_Number(intWDCount, intWCount) _
@@ -138,7 +138,7 @@ Module basORCA_PushAPI_Launchar
             Next
             swStreamWriter.Close()
 
-            strSPath = strSDelm & strCSVname
+            strSPath = strWorkFolder & strCSVname
             intRet = File_Move(strSPath, strOutForderName & "\" & strCSVname)
             intRet = Log_Write("診療行為連携ファイル出力", "ファイル名=" & strCSVname)
             frmMain.lisData.Items.Add("診療行為連携ファイル出力=" & strCSVname)
@@ -159,7 +159,7 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Hospital_Stay(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSDelm As String = ""
+        Dim strWorkFolder As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
@@ -193,13 +193,13 @@ Module basORCA_PushAPI_Launchar
 
             strCSVData = strCSVData1
 
-            strSDelm = Get_AppPath2() & "\Work\"
+            strWorkFolder = Get_AppPath2() & "\Work\"
 
-            swStreamWriter = New StreamWriter(strSDelm & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
+            swStreamWriter = New StreamWriter(strWorkFolder & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
             swStreamWriter.Write(strCSVData)
             swStreamWriter.Close()
 
-            strSPath = strSDelm & strCSVname
+            strSPath = strWorkFolder & strCSVname
             intRet = File_Move(strSPath, strOutForderName & "\" & strCSVname)
             intRet = Log_Write("入退院連携ファイル出力", "ファイル名=" & strCSVname)
             frmMain.lisData.Items.Add("入退院連携ファイル出力=" & strCSVname)
@@ -220,7 +220,7 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Infomation(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSDelm As String = ""
+        Dim strWorkFolder As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
@@ -254,13 +254,13 @@ Module basORCA_PushAPI_Launchar
 
             strCSVData = strCSVData1
 
-            strSDelm = Get_AppPath2() & "\Work\"
+            strWorkFolder = Get_AppPath2() & "\Work\"
 
-            swStreamWriter = New StreamWriter(strSDelm & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
+            swStreamWriter = New StreamWriter(strWorkFolder & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
             swStreamWriter.Write(strCSVData)
             swStreamWriter.Close()
 
-            strSPath = strSDelm & strCSVname
+            strSPath = strWorkFolder & strCSVname
             intRet = File_Move(strSPath, strOutForderName & "\" & strCSVname)
             intRet = Log_Write("患者登録連携ファイル出力", "ファイル名=" & strCSVname)
             frmMain.lisData.Items.Add("患者登録連携ファイル出力=" & strCSVname)
@@ -281,7 +281,7 @@ Module basORCA_PushAPI_Launchar
     Public Function Create_File_Patient_Memo(intWDCount As Integer) As Integer
         Dim intRet As Integer
         Dim intRtn As Integer = 0
-        Dim strSDelm As String = ""
+        Dim strWorkFolder As String = ""
         Dim strSPath As String
         Dim strCSVname As String = ""
         Dim strCSVData1 As String
@@ -323,13 +323,13 @@ Module basORCA_PushAPI_Launchar
 
             strCSVData = strCSVData1
 
-            strSDelm = Get_AppPath2() & "\Work\"
+            strWorkFolder = Get_AppPath2() & "\Work\"
 
-            swStreamWriter = New StreamWriter(strSDelm & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
+            swStreamWriter = New StreamWriter(strWorkFolder & strCSVname, False, System.Text.Encoding.GetEncoding("shift_jis"))
             swStreamWriter.Write(strCSVData)
             swStreamWriter.Close()
 
-            strSPath = strSDelm & strCSVname
+            strSPath = strWorkFolder & strCSVname
             intRet = File_Move(strSPath, strOutForderName & "\" & strCSVname)
             intRet = Log_Write("メモ登録連携ファイル出力", "ファイル名=" & strCSVname)
             frmMain.lisData.Items.Add("メモ登録連携ファイル出力=" & strCSVname)
