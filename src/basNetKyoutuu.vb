@@ -130,9 +130,9 @@ Module basNetKyoutuu
     ''' <summary>
     ''' プログラム起動
     ''' </summary>
-    Public Function Start_Process(ByVal strExe As String, ByVal strArguments As String, ByVal intWindowStyle As Integer) As Integer
+    Public Function Start_Process(ByVal strExe As String, ByVal strArguments As String, ByVal windowStyle As ProcessWindowStyle) As Integer
         Try
-            Process.Start(New ProcessStartInfo(strExe, strArguments) With {.WindowStyle = CType(intWindowStyle, ProcessWindowStyle)})
+            Process.Start(New ProcessStartInfo(strExe, strArguments) With {.WindowStyle = windowStyle})
             Return 0
         Catch ex As Exception
             Log_Write("エラー発生:Start_Process", strExe & " " & ex.Message)

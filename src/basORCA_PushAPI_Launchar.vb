@@ -513,35 +513,35 @@ Module basORCA_PushAPI_Launchar
                     Case "patient_accept"
                         intRet = Create_File_Patient_Accept(intCount)
                         If intRet = 0 AndAlso strLanchExeName(1).Length > 0 Then
-                            intRet = Start_Process(strLanchExeName(1), "", 3)
+                            intRet = Start_Process(strLanchExeName(1), "", ProcessWindowStyle.Maximized)
                             intRet = Log_Write("受付情報連携プログラム起動", "ファイル名=" & strLanchExeName(1))
                             frmMain.lisData.Items.Add("受付情報連携プログラム起動=" & strLanchExeName(1))
                         End If
                     Case "patient_infomation"
                         intRet = Create_File_Patient_Infomation(intCount)
                         If intRet = 0 AndAlso strLanchExeName(2).Length > 0 Then
-                            intRet = Start_Process(strLanchExeName(2), "", 3)
+                            intRet = Start_Process(strLanchExeName(2), "", ProcessWindowStyle.Maximized)
                             intRet = Log_Write("患者登録連携プログラム起動", "ファイル名=" & strLanchExeName(2))
                             frmMain.lisData.Items.Add("患者登録連携プログラム起動=" & strLanchExeName(2))
                         End If
                     Case "patient_account"
                         intRet = Create_File_Patient_Account(intCount)
                         If intRet = 0 AndAlso strLanchExeName(3).Length > 0 Then
-                            intRet = Start_Process(strLanchExeName(3), "", 3)
+                            intRet = Start_Process(strLanchExeName(3), "", ProcessWindowStyle.Maximized)
                             intRet = Log_Write("診療行為連携プログラム起動", "ファイル名=" & strLanchExeName(3))
                             frmMain.lisData.Items.Add("診療行為連携プログラム起動=" & strLanchExeName(3))
                         End If
                     Case "patient_hospital_stay"
                         intRet = Create_File_Patient_Hospital_Stay(intCount)
                         If intRet = 0 AndAlso strLanchExeName(4).Length > 0 Then
-                            intRet = Start_Process(strLanchExeName(4), "", 3)
+                            intRet = Start_Process(strLanchExeName(4), "", ProcessWindowStyle.Maximized)
                             intRet = Log_Write("入退院登録連携プログラム起動", "ファイル名=" & strLanchExeName(4))
                             frmMain.lisData.Items.Add("入退院登録連携プログラム起動=" & strLanchExeName(4))
                         End If
                     Case "patient_memo"
                         intRet = Create_File_Patient_Memo(intCount)
                         If intRet = 0 AndAlso strLanchExeName(5).Length > 0 Then
-                            intRet = Start_Process(strLanchExeName(5), "", 3)
+                            intRet = Start_Process(strLanchExeName(5), "", ProcessWindowStyle.Maximized)
                             intRet = Log_Write("メモ登録連携プログラム起動", "ファイル名=" & strLanchExeName(5))
                             frmMain.lisData.Items.Add("メモ登録連携プログラム起動=" & strLanchExeName(5))
                         End If
