@@ -47,7 +47,7 @@ Module basAutoUpdate
         Dim strVer As String = ""
         Dim strPATN As String = String.Format("Ver-{0}", My.Application.Info.Version.ToString)
         Dim intPos_Verf As Integer = 0
-        Dim intPos_rer As Integer = 0
+        Dim intPos_VerEnd As Integer = 0
         Dim blnRtn As Boolean = False
         Try
             'WebClientの作成
@@ -62,9 +62,9 @@ Module basAutoUpdate
             intPos_Verf = strHTML.IndexOf("Ver-", 0)
             If intPos_Verf >= 0 Then
                 'バージョン終了位置
-                intPos_rer = strHTML.IndexOf(" は", intPos_Verf)
+                intPos_VerEnd = strHTML.IndexOf(" は", intPos_Verf)
                 'バージョン確定
-                strVer = strHTML.Substring(intPos_Verf, intPos_rer - intPos_Verf)
+                strVer = strHTML.Substring(intPos_Verf, intPos_VerEnd - intPos_Verf)
             Else
                 Throw New FormatException("更新ページにバージョンがありません。")
             End If

@@ -563,7 +563,7 @@ Module basORCA_PushAPI_Launchar
         Dim intRet As Integer
         Dim intRtn As Integer = 0
         Dim dteLastGetTime As DateTime
-        Dim dteformatString As DateTime
+        Dim dteNewLastGetTime As DateTime
 
         Try
 
@@ -577,9 +577,9 @@ Module basORCA_PushAPI_Launchar
                     If intPushDataCount > 0 Then
                         If blnUpdate Then
                             dteLastGetTime = DateTime.Parse(strGetLastDate & " " & strGetLastTime)
-                            dteformatString = dteLastGetTime.AddMinutes(1)
-                            strGetLastDate = dteformatString.ToString("yyyy/MM/dd")
-                            strGetLastTime = dteformatString.ToString("HH:mm:ss")
+                            dteNewLastGetTime = dteLastGetTime.AddMinutes(1)
+                            strGetLastDate = dteNewLastGetTime.ToString("yyyy/MM/dd")
+                            strGetLastTime = dteNewLastGetTime.ToString("HH:mm:ss")
                             intRet = Put_Sys_Last_Update_Date()
                             intRet = Put_Sys_Last_Update_Time()
                             blnUpdate = False

@@ -140,7 +140,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub mnuToolORCA_AP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolORCA_API.Click
+    Private Sub mnuToolORCA_API_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolORCA_API.Click
         'オプションフォームにオブジェクトを渡してダイアログを表示
         Dim objfrmOptionORCA_API As New frmOptionORCA_API
         objfrmOptionORCA_API.ShowInTaskbar = False

@@ -78,8 +78,8 @@ Public Class frmOption
         strPushData2Log = If(chkLog.Checked, "1", "0")
 
         '保存
-        Dim bolRtn As Integer
-        bolRtn = Put_Sys()
+        Dim intRtn As Integer
+        intRtn = Put_Sys()
         '終了
         Me.Close()
 
