@@ -46,7 +46,7 @@ Module basAutoUpdate
         Dim strHTML As String
         Dim strVer As String = ""
         Dim strPATN As String = String.Format("Ver-{0}", My.Application.Info.Version.ToString)
-        Dim intPos_Verf As Integer = 0
+        Dim intPos_VerStart As Integer = 0
         Dim intPos_VerEnd As Integer = 0
         Dim blnRtn As Boolean = False
         Try
@@ -59,12 +59,12 @@ Module basAutoUpdate
             strHTML = webClient_DL.DownloadString(strUpdateURL)
 
             'バージョン開始位置
-            intPos_Verf = strHTML.IndexOf("Ver-", 0)
-            If intPos_Verf >= 0 Then
+            intPos_VerStart = strHTML.IndexOf("Ver-", 0)
+            If intPos_VerStart >= 0 Then
                 'バージョン終了位置
-                intPos_VerEnd = strHTML.IndexOf(" は", intPos_Verf)
+                intPos_VerEnd = strHTML.IndexOf(" は", intPos_VerStart)
                 'バージョン確定
-                strVer = strHTML.Substring(intPos_Verf, intPos_VerEnd - intPos_Verf)
+                strVer = strHTML.Substring(intPos_VerStart, intPos_VerEnd - intPos_VerStart)
             Else
                 Throw New FormatException("更新ページにバージョンがありません。")
             End If
