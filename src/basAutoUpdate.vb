@@ -76,9 +76,6 @@ Module basAutoUpdate
             Else
                 blnRtn = False
             End If
-        Catch ex As Exception
-            '確認失敗は呼出し元で表示する
-            Throw
         Finally
             '解放
             If webClient_DL IsNot Nothing Then webClient_DL.Dispose()
